@@ -14,8 +14,9 @@ Module Server
                 Do While reader.ReadLine() <> ""
                 Loop
                 Dim file As String = System.IO.Path.Combine(args(1), System.IO.Path.GetFileName(New System.Uri(requestLine.Split(" "c)(1)).AbsolutePath))
-                Dim body As Byte() = If(System.IO.File.Exists(file), System.IO.File.ReadAllBytes(file), New Byte() {})
-                Dim status As String = If(System.IO.File.Exists(file), "200 OK", "404 Not Found")
+                Dim found As Boolean = System.IO.File.Exists(file)
+                Dim body As Byte() = If(found, System.IO.File.ReadAllBytes(file), New Byte() {})
+                Dim status As String = If(found, "200 OK", "404 Not Found")
                 Dim head As Byte() = System.Text.Encoding.ASCII.GetBytes("HTTP/1.1 " & status & vbCrLf & "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
                 stream.Write(head, 0, head.Length)
                 stream.Write(body, 0, body.Length)
