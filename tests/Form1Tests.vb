@@ -1,4 +1,4 @@
-' The jobs of ../shared/NOTES.md, each through Form1 as the program makes and shows it. Run under
+' The program's jobs, each through Form1 as the program makes and shows it. Run under
 ' Xvfb; the Download test needs the stand-in browser engine, which the project reference copies
 ' beside the tests.
 Public Class Form1Tests
